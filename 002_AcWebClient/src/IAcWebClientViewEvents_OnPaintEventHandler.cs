@@ -1,0 +1,10 @@
+using System.Runtime.InteropServices;
+
+namespace AcWebClient
+{
+	/// <summary>
+	/// Handler type for OnPaint, not exposed to COM.
+	/// </summary>
+	[ComVisible(false)]
+	public delegate void IAcWebClientViewEvents_OnPaintEventHandler();
+}

@@ -103,6 +103,31 @@ namespace AcWebClient
         [DispIdAttribute(228)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         public virtual extern void ShowDesigner();
+
+        /// <summary>
+        /// OnCanResize
+        /// </summary>
+        public virtual extern event IAcReportViewXEvents_OnCanResizeEventHandler OnCanResize;
+
+        /// <summary>
+        /// OnClick
+        /// </summary>
+        public virtual extern event IAcReportViewXEvents_OnClickEventHandler OnClick;
+
+        /// <summary>
+        /// OnConstrainedResize
+        /// </summary>
+        public virtual extern event IAcReportViewXEvents_OnConstrainedResizeEventHandler OnConstrainedResize;
+
+        /// <summary>
+        /// OnDblClick
+        /// </summary>
+        public virtual extern event IAcReportViewXEvents_OnDblClickEventHandler OnDblClick;
+
+        /// <summary>
+        /// OnResize
+        /// </summary>
+        public virtual extern event IAcReportViewXEvents_OnResizeEventHandler OnResize;
     }
 
 
@@ -335,6 +360,46 @@ namespace AcWebClient
         [DispIdAttribute(251)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         public virtual extern int LoadAptFromFile([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string FileName);
+
+        /// <summary>
+        /// OnActivate
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnActivateEventHandler OnActivate;
+
+        /// <summary>
+        /// OnClick
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnClickEventHandler OnClick;
+
+        /// <summary>
+        /// OnCreate
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnCreateEventHandler OnCreate;
+
+        /// <summary>
+        /// OnDblClick
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnDblClickEventHandler OnDblClick;
+
+        /// <summary>
+        /// OnDestroy
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnDestroyEventHandler OnDestroy;
+
+        /// <summary>
+        /// OnDeactivate
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnDeactivateEventHandler OnDeactivate;
+
+        /// <summary>
+        /// OnKeyPress
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnKeyPressEventHandler OnKeyPress;
+
+        /// <summary>
+        /// OnPaint
+        /// </summary>
+        public virtual extern event IAcWebClientViewEvents_OnPaintEventHandler OnPaint;
     }
 
 
@@ -540,6 +605,52 @@ namespace AcWebClient
     /// </summary>
     [ComVisibleAttribute(false)]
     public delegate void IAcReportViewXEvents_OnResizeEventHandler();
+
+    /// <summary>
+    /// AcReportViewX is the interface that `new AcReportViewX()` creates through CoClass. It joins
+    /// the control's methods and its .NET events; its GUID is that of IAcReportViewX.
+    /// </summary>
+    [ComImportAttribute()]
+    [GuidAttribute("7C4EF436-9303-4653-86B1-7D6BEF0728DC")]
+    [CoClassAttribute(typeof(AcReportViewXClass))]
+    public interface AcReportViewX : IAcReportViewX, IAcReportViewXEvents_Event
+    {
+    }
+
+
+    /// <summary>
+    /// IAcReportViewXEvents_Event gives the .NET events of the control, one for each method of
+    /// IAcReportViewXEvents, each typed by its delegate above.
+    /// </summary>
+    [ComVisibleAttribute(false)]
+    public interface IAcReportViewXEvents_Event
+    {
+
+        /// <summary>
+        /// OnCanResize
+        /// </summary>
+        event IAcReportViewXEvents_OnCanResizeEventHandler OnCanResize;
+
+        /// <summary>
+        /// OnClick
+        /// </summary>
+        event IAcReportViewXEvents_OnClickEventHandler OnClick;
+
+        /// <summary>
+        /// OnConstrainedResize
+        /// </summary>
+        event IAcReportViewXEvents_OnConstrainedResizeEventHandler OnConstrainedResize;
+
+        /// <summary>
+        /// OnDblClick
+        /// </summary>
+        event IAcReportViewXEvents_OnDblClickEventHandler OnDblClick;
+
+        /// <summary>
+        /// OnResize
+        /// </summary>
+        event IAcReportViewXEvents_OnResizeEventHandler OnResize;
+    }
     
     /// <summary>
     /// IAcWebClientView follows the same dual-interface rules as IAcReportViewX. Member order is
@@ -767,5 +878,17 @@ namespace AcWebClient
         [DispIdAttribute(251)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         int LoadAptFromFile([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string FileName);
+    }
+
+
+    /// <summary>
+    /// AcWebClientView is the interface that `new AcWebClientView()` creates through CoClass. It
+    /// joins the control's methods and its .NET events; its GUID is that of IAcWebClientView.
+    /// </summary>
+    [ComImportAttribute()]
+    [GuidAttribute("4B3333D2-DD4C-4BD9-8517-7C4E93E9DA98")]
+    [CoClassAttribute(typeof(AcWebClientViewClass))]
+    public interface AcWebClientView : IAcWebClientView, IAcWebClientViewEvents_Event
+    {
     }
 }

@@ -276,4 +276,123 @@ namespace AcReport {
     
     [ComVisible(false)]
     public delegate void IAcRptEngineEventDispatch_OnFunctionEventHandler(string a, object b, object c, object d, ref object e);
+    
+    [ComEventInterface(typeof(IAcRptEngineEventDispatch), typeof(IAcRptEngineEventDispatch_EventProvider))]
+    [ComVisible(false)]
+    public interface IAcRptEngineEventDispatch_Event {
+        
+        event IAcRptEngineEventDispatch_OnFunctionEventHandler OnFunction;
+    }
+    
+    /// <summary>
+    /// Owner of the dispatch sinks, written like IAcRptEngineEvent_EventProvider: one sink and
+    /// one Advise per added handler, the cookie kept on the sink for its Unadvise.
+    /// </summary>
+    internal sealed class IAcRptEngineEventDispatch_EventProvider : IAcRptEngineEventDispatch_Event, IDisposable {
+        
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+        
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+        
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+        
+        private void Init() {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint tmpConnectionPoint = null;
+            System.Guid tmpIID = typeof(IAcRptEngineEventDispatch).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
+            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmpConnectionPoint));
+            m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+        
+        // Adds a new event
+        public void add_OnFunction(IAcRptEngineEventDispatch_OnFunctionEventHandler handler) {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if ((this.m_ConnectionPoint == null)) {
+                    this.Init();
+                }
+                IAcRptEngineEventDispatch_SinkHelper tmpSinkHelper = new IAcRptEngineEventDispatch_SinkHelper();
+                int tmpCookie = 0;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
+                tmpSinkHelper.m_dwCookie = tmpCookie;
+                tmpSinkHelper.m_OnFunctionDelegate = handler;
+                this.m_aEventSinkHelpers.Add(tmpSinkHelper);
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        // Removes the registered callbacks to this event
+        public void remove_OnFunction(IAcRptEngineEventDispatch_OnFunctionEventHandler handler) {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if ((this.m_aEventSinkHelpers != null)) {
+                    int tmpCount = this.m_aEventSinkHelpers.Count;
+                    int tmpIdx = 0;
+                    for (
+                    ; (tmpIdx < tmpCount); 
+                    tmpIdx = (tmpIdx + 1)) {
+                        IAcRptEngineEventDispatch_SinkHelper tmpSinkHelper = ((IAcRptEngineEventDispatch_SinkHelper)(this.m_aEventSinkHelpers[tmpIdx]));
+                        if (((tmpSinkHelper.m_OnFunctionDelegate != null) 
+                                    && tmpSinkHelper.m_OnFunctionDelegate.Equals(handler))) {
+                            this.m_aEventSinkHelpers.RemoveAt(tmpIdx);
+                            this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
+                            // If there are no more events then release the connection point
+                            if ((tmpCount > 1)) {
+                                break;
+                            }
+                            System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                            this.m_ConnectionPoint = null;
+                            this.m_aEventSinkHelpers = null;
+                            break;
+                        }
+                    }
+                }
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        event IAcRptEngineEventDispatch_OnFunctionEventHandler IAcRptEngineEventDispatch_Event.OnFunction {
+            add {
+                this.add_OnFunction(value);
+            }
+            remove {
+                this.remove_OnFunction(value);
+            }
+        }
+        
+        public IAcRptEngineEventDispatch_EventProvider(object obj) {
+            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(obj));
+        }
+        
+        public void Finalize() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if ((this.m_ConnectionPoint != null)) {
+                    int tmpCount = this.m_aEventSinkHelpers.Count;
+                    int tmpIdx = 0;
+                    for (
+                    ; (tmpIdx < tmpCount); 
+                    tmpIdx = (tmpIdx + 1)) {
+                        IAcRptEngineEventDispatch_SinkHelper tmpSinkHelper = ((IAcRptEngineEventDispatch_SinkHelper)(this.m_aEventSinkHelpers[tmpIdx]));
+                        this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                }
+            }
+            catch (System.Exception ) {
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        public void Dispose() {
+            this.Finalize();
+            GC.SuppressFinalize(this);
+        }
+    }
 }

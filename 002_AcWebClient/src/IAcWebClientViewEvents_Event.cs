@@ -4,8 +4,10 @@ namespace AcWebClient
 {
 	/// <summary>
 	/// The .NET events of the viewer control, one for each method of IAcWebClientViewEvents, each
-	/// typed by the delegate in its own file.
+	/// typed by the delegate in its own file. The runtime reads ComEventInterface to find the provider
+	/// that connects a handler to the control.
 	/// </summary>
+	[ComEventInterface(typeof(IAcWebClientViewEvents), typeof(IAcWebClientViewEvents_EventProvider))]
 	[ComVisible(false)]
 	public interface IAcWebClientViewEvents_Event
 	{

@@ -620,8 +620,10 @@ namespace AcWebClient
 
     /// <summary>
     /// IAcReportViewXEvents_Event gives the .NET events of the control, one for each method of
-    /// IAcReportViewXEvents, each typed by its delegate above.
+    /// IAcReportViewXEvents, each typed by its delegate above. The runtime reads ComEventInterface
+    /// to find the provider that connects a handler to the control.
     /// </summary>
+    [ComEventInterfaceAttribute(typeof(IAcReportViewXEvents), typeof(IAcReportViewXEvents_EventProvider))]
     [ComVisibleAttribute(false)]
     public interface IAcReportViewXEvents_Event
     {

@@ -19,7 +19,7 @@ Namespace My
         'My.Settings is read before the main window opens, so that its save on Shutdown is wired.
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            My.Settings.Reload()
+            Dim settings As MySettings = My.Settings
             Me.MainForm = New Global.System.Windows.Forms.Form()
         End Sub
     End Class

@@ -854,8 +854,8 @@ namespace AcReport {
         }
         
         public void Dispose() {
-            // Finalize is called directly, then SuppressFinalize keeps the GC from running it a
-            // second time for this object.
+            // This calls the Finalize in the other part of this class, since C# can't call object's.
+            // The GC never runs that method, so SuppressFinalize has nothing to keep from it.
             this.Finalize();
             GC.SuppressFinalize(this);
         }

@@ -186,28 +186,10 @@ namespace AcReport {
         /// and starts an empty sink list.
         /// </summary>
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint tmpConnectionPoint = null;
-            System.Guid tmpIID = new System.Guid(new byte[] {
-                        230,
-                        233,
-                        163,
-                        141,
-                        223,
-                        237,
-                        118,
-                        68,
-                        179,
-                        101,
-                        55,
-                        174,
-                        8,
-                        109,
-                        134,
-                        178});
+            System.Guid tmpIID = typeof(IAcRptEngineEvent).GUID;
             // If the engine does not offer this connection point, the COM call fails here, before
             // any sink is created or advised.
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmpConnectionPoint));
+            m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         

@@ -17,26 +17,8 @@ namespace AcWebClient {
         private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
         
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint tmpConnectionPoint = null;
-            System.Guid tmpIID = new System.Guid(new byte[] {
-                        4,
-                        108,
-                        20,
-                        17,
-                        69,
-                        203,
-                        232,
-                        66,
-                        178,
-                        188,
-                        34,
-                        187,
-                        98,
-                        198,
-                        237,
-                        60});
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmpConnectionPoint));
+            System.Guid tmpIID = typeof(IAcReportViewXEvents).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         

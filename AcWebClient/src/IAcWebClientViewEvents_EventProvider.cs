@@ -17,26 +17,8 @@ namespace AcWebClient {
         private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
         
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint tmpConnectionPoint = null;
-            System.Guid tmpIID = new System.Guid(new byte[] {
-                        167,
-                        255,
-                        33,
-                        73,
-                        109,
-                        230,
-                        255,
-                        69,
-                        172,
-                        27,
-                        61,
-                        84,
-                        11,
-                        87,
-                        170,
-                        107});
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmpConnectionPoint));
+            System.Guid tmpIID = typeof(IAcWebClientViewEvents).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         

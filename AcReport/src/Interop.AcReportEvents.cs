@@ -310,9 +310,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEventDispatch_SinkHelper tmpSinkHelper = new IAcRptEngineEventDispatch_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnFunctionDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }

@@ -204,13 +204,11 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
                 // Each subscription gets its own sink and its own Advise, even for the same
                 // handler. Adding one handler twice makes the engine call it twice per event.
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 // The cookie is kept on the sink because Unadvise needs it. If Advise throws, the
                 // sink is never stored in the list, so nothing is left to remove later.
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 // The delegate is set only after Advise returns. An event raised in between
                 // reaches a sink with a null delegate, which just returns.
                 tmpSinkHelper.m_OnFunctionDelegate = handler;
@@ -274,9 +272,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnGetValueDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -325,9 +321,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_AfterPrintDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -376,9 +370,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_BeforePrintDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -427,9 +419,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_BeforeDesignDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -478,9 +468,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_AfterDesignDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -529,9 +517,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_BeforePrepareDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -580,9 +566,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_AfterPrepareDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -631,9 +615,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_BeforePreviewDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -682,9 +664,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnCellModifyDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -733,9 +713,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnGetCellModifyLogDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -784,9 +762,7 @@ namespace AcReport {
                     this.Init();
                 }
                 IAcRptEngineEvent_SinkHelper tmpSinkHelper = new IAcRptEngineEvent_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnMeasureCellModifyLogDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }

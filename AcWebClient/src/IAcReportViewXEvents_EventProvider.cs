@@ -30,9 +30,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcReportViewXEvents_SinkHelper tmpSinkHelper = new IAcReportViewXEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnCanResizeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -90,9 +88,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcReportViewXEvents_SinkHelper tmpSinkHelper = new IAcReportViewXEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnClickDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -150,9 +146,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcReportViewXEvents_SinkHelper tmpSinkHelper = new IAcReportViewXEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnConstrainedResizeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -210,9 +204,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcReportViewXEvents_SinkHelper tmpSinkHelper = new IAcReportViewXEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnDblClickDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -270,9 +262,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcReportViewXEvents_SinkHelper tmpSinkHelper = new IAcReportViewXEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnResizeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }

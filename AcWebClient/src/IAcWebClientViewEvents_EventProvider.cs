@@ -30,9 +30,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnActivateDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -90,9 +88,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnClickDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -150,9 +146,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnCreateDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -210,9 +204,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnDblClickDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -270,9 +262,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnDestroyDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -330,9 +320,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnDeactivateDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -390,9 +378,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnKeyPressDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -450,9 +436,7 @@ namespace AcWebClient {
                     this.Init();
                 }
                 IAcWebClientViewEvents_SinkHelper tmpSinkHelper = new IAcWebClientViewEvents_SinkHelper();
-                int tmpCookie = 0;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_OnPaintDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }

@@ -7,7 +7,7 @@ namespace AcReport
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.Guid("5AC9F2DF-FE94-49B0-B176-A8F4A030B2CC")]
-    [System.Runtime.InteropServices.TypeLibType((short)4160)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IAcRecordset : ADODB._Recordset
     {
         /// <summary>
@@ -283,7 +283,7 @@ namespace AcReport
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1016)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)]
-        object GetRows([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue((int)-1) ] int Rows, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object Start, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object Fields);
+        object GetRows([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue(-1) ] int Rows, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object Start, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object Fields);
 
         /// <summary>
         /// Moves the position of the current record in a Recordset object.
@@ -325,21 +325,21 @@ namespace AcReport
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1022)]
-        void Open([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object Source, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object ActiveConnection, [System.Runtime.InteropServices.In()] ADODB.CursorTypeEnum CursorType = (ADODB.CursorTypeEnum)(-1), [System.Runtime.InteropServices.In()] ADODB.LockTypeEnum LockType = (ADODB.LockTypeEnum)(-1), [System.Runtime.InteropServices.In()] int Options = (int)-1);
+        void Open([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object Source, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct) ] object ActiveConnection, [System.Runtime.InteropServices.In()] ADODB.CursorTypeEnum CursorType = (ADODB.CursorTypeEnum)(-1), [System.Runtime.InteropServices.In()] ADODB.LockTypeEnum LockType = (ADODB.LockTypeEnum)(-1), [System.Runtime.InteropServices.In()] int Options = -1);
 
         /// <summary>
         /// Refreshes the data in a Recordset object from the underlying data provider.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1023)]
-        void Requery([System.Runtime.InteropServices.In()] int Options = (int)-1);
+        void Requery([System.Runtime.InteropServices.In()] int Options = -1);
 
         /// <summary>
         /// Synchronizes the current Recordset object with data in the underlying database.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809378)]
-        [System.Runtime.InteropServices.TypeLibFunc((short)64)]
+        [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void _xResync([System.Runtime.InteropServices.In()] ADODB.AffectEnum AffectRecords = (ADODB.AffectEnum)(3));
 
         /// <summary>
@@ -484,7 +484,7 @@ namespace AcReport
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809392)]
-        [System.Runtime.InteropServices.TypeLibFunc((short)64)]
+        [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
         ADODB.Recordset _xClone();
 
@@ -536,8 +536,8 @@ namespace AcReport
         bool Supports([System.Runtime.InteropServices.In()] ADODB.CursorOptionEnum CursorOptions);
         /// <summary>
         /// DispId -8 is a reserved negative dispatch id, and IndexerName gives the indexer the name
-        /// Collect. TypeLibFunc 64 marks the member hidden, and managed callers reach it as
-        /// this[index].
+        /// Collect. TypeLibFunc FHidden on the accessors marks the member hidden, and managed callers
+        /// reach it as this[index].
         /// </summary>
         [System.Runtime.InteropServices.DispId(-8)]
         [System.Runtime.CompilerServices.IndexerName("Collect")]
@@ -547,13 +547,13 @@ namespace AcReport
             // field value can be DBNull.
             [System.Runtime.InteropServices.DispId(-8)]
             [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)]
-            [System.Runtime.InteropServices.TypeLibFunc((short)64)]
+            [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
             get;
             // Writing through the indexer edits the current record, which then waits for Update,
             // or for UpdateBatch in batch mode.
             [System.Runtime.InteropServices.DispId(-8)]
-            [System.Runtime.InteropServices.TypeLibFunc((short)64)]
+            [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
             [param: System.Runtime.InteropServices.In()]
             [param: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)]
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -583,7 +583,7 @@ namespace AcReport
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1058)]
-        void Find([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string Criteria, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue((int)(0))] int SkipRecords, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue((ADODB.SearchDirectionEnum)(1))] ADODB.SearchDirectionEnum SearchDirection, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Start);
+        void Find([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string Criteria, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue(0)] int SkipRecords, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue((ADODB.SearchDirectionEnum)(1))] ADODB.SearchDirectionEnum SearchDirection, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object Start);
 
         /// <summary>
         /// Cancels execution of a pending, asynchronous Execute or Open operation.
@@ -618,7 +618,7 @@ namespace AcReport
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610874883)]
-        [System.Runtime.InteropServices.TypeLibFunc((short)64)]
+        [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void _xSave([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr) ] string FileName, [System.Runtime.InteropServices.In()] ADODB.PersistFormatEnum PersistFormat = (ADODB.PersistFormatEnum)0);
 
         /// <summary>
@@ -660,7 +660,7 @@ namespace AcReport
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1062)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
-        string GetString([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue((ADODB.StringFormatEnum)(2))] ADODB.StringFormatEnum StringFormat, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue((int)-1) ] int NumRows, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr) ] string ColumnDelimeter, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr) ] string RowDelimeter, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr) ] string NullExpr);
+        string GetString([System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue((ADODB.StringFormatEnum)(2))] ADODB.StringFormatEnum StringFormat, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.DefaultParameterValue(-1) ] int NumRows, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr) ] string ColumnDelimeter, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr) ] string RowDelimeter, [System.Runtime.InteropServices.In(), System.Runtime.InteropServices.Optional(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr) ] string NullExpr);
 
         /// <summary>
         /// Specifies the name of the data member to be retrieved from the object referenced by the DataSource property.
